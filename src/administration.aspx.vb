@@ -27,6 +27,7 @@ Partial Class navigation_administration
 
                 ' Role checks run before the licence checks. Any PR or RS node those checks
                 ' disable again gets a licence tooltip, replacing the role tooltip set here.
+                Session.Remove("ValidStatus")
                 Call ShowHideTreeNodes()
                 Call ExpandCollapseNodes()
 
