@@ -9,55 +9,11 @@ Imports Telerik.Web.UI
 Namespace ASP
 Public Class navigation_administration_aspx
     Inherits Global.navigation_administration
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
     Private Shared __fileDependencies As Object
-
-    '''<summary>
-    '''litHead control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents litHead As Global.System.Web.UI.WebControls.Literal
-
-    '''<summary>
-    '''Head1 control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents Head1 As Global.System.Web.UI.HtmlControls.HtmlHead
-
-    '''<summary>
-    '''PasswordResetHome control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents PasswordResetHome As Global.System.Web.UI.WebControls.TextBox
-
-    '''<summary>
-    '''RemoteSitesHome control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents RemoteSitesHome As Global.System.Web.UI.WebControls.TextBox
-
-    '''<summary>
-    '''form1 control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents form1 As Global.System.Web.UI.HtmlControls.HtmlForm
 
     <DebuggerNonUserCode()>
     Public Sub New()
@@ -111,19 +67,19 @@ Public Class navigation_administration_aspx
     End Function
 
     Private Sub __RenderRadCodeBlock1(ByVal __w As HtmlTextWriter, ByVal parameterContainer As Control)
-        Me.WriteUTF8ResourceString(__w, 0, 333, True)
+        Me.WriteUTF8ResourceString(__w, 0, 212, True)
         __w.Write(Me.RadTreeView1.ClientID)
-        Me.WriteUTF8ResourceString(__w, 333, 258, True)
+        Me.WriteUTF8ResourceString(__w, 212, 70, True)
         __w.Write(Me.RadAjaxManager1.ClientID)
         __w.Write(""");" & vbCrLf & "        ajaxManager.ajaxRequest(""RefreshAdminTree"");" & vbCrLf & "        return false;" & vbCrLf & "    }" & vbCrLf & vbCrLf & "    function highlightNodes(nodesToHighlight) {" & vbCrLf & vbCrLf & "        var tree = $find(""")
         __w.Write(Me.RadTreeView1.ClientID)
-        Me.WriteUTF8ResourceString(__w, 591, 587, True)
+        Me.WriteUTF8ResourceString(__w, 282, 284, True)
         __w.Write(Me.RadTreeView1.ClientID)
-        Me.WriteUTF8ResourceString(__w, 1178, 588, True)
+        Me.WriteUTF8ResourceString(__w, 566, 97, True)
         __w.Write(Me.RadAjaxManager1.ClientID)
         __w.Write(""").ajaxRequest(""RefreshPR_Administration"");" & vbCrLf & vbCrLf & "        if (SelectNode == 'Refresh_Licenses')" & vbCrLf & "            $find(""")
         __w.Write(Me.RadAjaxManager1.ClientID)
-        Me.WriteUTF8ResourceString(__w, 1766, 11103, True)
+        Me.WriteUTF8ResourceString(__w, 663, 772, True)
     End Sub
 
     <DebuggerNonUserCode()>
