@@ -111,29 +111,20 @@ Public Class AdministrationPageTests
         Assert.IsFalse(IsExpanded(LaterSession.GetHtml(PageClient.PagePath), "2"))
     End Sub
 
-    <Test>
-    Public Sub DisablesThePortalNodesWhenItsSubscriptionHasExpired()
-        SetSetting("PasswordResetLicenseKey", "KEY")
+    <TestCase("KEY", Expired, "3")>
+    <TestCase("", PortalWizard, "4")>
+    Public Sub DisablesThePortalNodesWhenExpiredOrWithoutPortalAuditing(ByVal LicenseKey As String, ByVal ToolTip As String, ByVal PasswordResetHome As String)
+        If LicenseKey <> "" Then
+            SetSetting("PasswordResetLicenseKey", LicenseKey)
+        End If
         Page.SignIn("alice", String.Join(",", PortalNodes))
 
         Dim Html As String = Page.GetHtml(PageClient.PagePath)
 
         For Each Node As String In PortalNodes
-            AssertDisabled(Html, Node, Expired)
+            AssertDisabled(Html, Node, ToolTip)
         Next
-        Assert.AreEqual("3", PageClient.TextBoxValue(Html, "PasswordResetHome"))
-    End Sub
-
-    <Test>
-    Public Sub DisablesThePortalNodesWithoutPortalAuditing()
-        Page.SignIn("alice", String.Join(",", PortalNodes))
-
-        Dim Html As String = Page.GetHtml(PageClient.PagePath)
-
-        For Each Node As String In PortalNodes
-            AssertDisabled(Html, Node, PortalWizard)
-        Next
-        Assert.AreEqual("4", PageClient.TextBoxValue(Html, "PasswordResetHome"))
+        Assert.AreEqual(PasswordResetHome, PageClient.TextBoxValue(Html, "PasswordResetHome"))
     End Sub
 
     <Test>
