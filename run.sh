@@ -71,7 +71,7 @@ if [ "$mode" = test ]; then
     runner=$(ls ~/.nuget/packages/nunit.consolerunner/*/tools/nunit3-console.exe | tail -n 1)
     SITE_URL="http://127.0.0.1:$port" \
     DB_CONNECTION="Host=127.0.0.1;Database=$db;Username=$db_user;Password=$db_password" \
-        mono "$runner" tests/bin/Tests.dll --noheader --result="$work/TestResult.xml" || tests_status=$?
+        mono "$runner" tests/bin/Tests.dll --inprocess --noheader --result="$work/TestResult.xml" || tests_status=$?
     sed -n 's/.*<test-run [^>]* passed="\([0-9]*\)" failed="\([0-9]*\)".*/\1 passed, \2 failed/p' "$work/TestResult.xml"
     exit "${tests_status:-0}"
 else
