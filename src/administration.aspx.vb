@@ -32,7 +32,7 @@ Partial Class navigation_administration
                 Call ExpandCollapseNodes()
 
                 Call EnableDisableResetPortalTreeNodes()
-                Call EnableDisableSiteLocatiomTreeNodes()
+                Call EnableDisableSiteLocationTreeNodes()
 
                 ' Set by the redirects in RadAjaxManager1_AjaxRequest, so a licence or portal
                 ' change reopens with the relevant node selected.
@@ -48,7 +48,7 @@ Partial Class navigation_administration
 
             Else
                 Call EnableDisableResetPortalTreeNodes()
-                Call EnableDisableSiteLocatiomTreeNodes()
+                Call EnableDisableSiteLocationTreeNodes()
 
                 ' The emergency account always sees all three branches open, whatever state is
                 ' stored.
@@ -311,7 +311,7 @@ Partial Class navigation_administration
         LicenseCheck = PasswordResetPortal.License.ValidateLicenseKey()
 
         ' DisableNode reads this to choose the tooltip, so it must be set before the DisableNode
-        ' calls below. EnableDisableSiteLocatiomTreeNodes overwrites it, so after Page_Load it
+        ' calls below. EnableDisableSiteLocationTreeNodes overwrites it, so after Page_Load it
         ' holds the remote-site status.
         Session("ValidStatus") = LicenseCheck
 
@@ -351,7 +351,7 @@ Partial Class navigation_administration
 
     End Sub
 
-    Public Sub EnableDisableSiteLocatiomTreeNodes()
+    Public Sub EnableDisableSiteLocationTreeNodes()
 
         Dim LicenseCheck As Integer
         LicenseCheck = License.ValidateRemoteSiteLicenseKey()
